@@ -835,6 +835,48 @@ Partial Public Class Reader
 
     End Sub
 
+    ''' <summary>
+    ''' Writes outputReportBuffer when blnWrite is set, then starts the read of the reply, which
+    ''' ends in GetInputReportData.
+    ''' </summary>
+    Private Sub ExchangeInputAndOutputReports(ByVal blnWrite As Boolean)
+        Dim success As Boolean
+        If blnWrite Then
+            Dim numberOfBytesWritten As Integer
+            HID_FileIO.SafeNativeMethods.WriteFile(writeHandle, outputReportBuffer, outputReportBuffer.Length, numberOfBytesWritten, IntPtr.Zero)
+        End If
+        Dim readReport As New ReadInputReportDelegate(AddressOf ReadInputReport)
+        readReport.BeginInvoke(hidHandle, readHandle, writeHandle, myDeviceDetected, inputReportBuffer, success, AddressOf GetInputReportData, readReport)
+    End Sub
+
+    ''' <summary>
+    ''' Reads one input report into readBuffer through an overlapped ReadFile, waiting at most
+    ''' gintUSBWaitTime ms. A read that cannot even start marks the device as gone.
+    ''' </summary>
+    Private Sub ReadInputReport(ByVal hidHandle As SafeFileHandle, ByVal readHandle As SafeFileHandle, ByVal writeHandle As SafeFileHandle, ByRef myDeviceDetected As Boolean, ByRef readBuffer() As Byte, ByRef success As Boolean)
+        Dim eventObject As IntPtr = HID_FileIO.SafeNativeMethods.CreateEvent(IntPtr.Zero, False, False, Nothing)
+        Dim hidOverlapped As New NativeOverlapped
+        hidOverlapped.EventHandle = eventObject
+        Dim nonManagedOverlapped As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(hidOverlapped))
+        Marshal.StructureToPtr(hidOverlapped, nonManagedOverlapped, False)
+        Dim nonManagedBuffer As IntPtr = Marshal.AllocHGlobal(readBuffer.Length)
+        Dim numberOfBytesRead As Integer
+
+        success = HID_FileIO.SafeNativeMethods.ReadFile(readHandle, nonManagedBuffer, readBuffer.Length, numberOfBytesRead, nonManagedOverlapped)
+        If Not success Then
+            If Marshal.GetLastWin32Error() = ERROR_IO_PENDING Then
+                success = (HID_FileIO.SafeNativeMethods.WaitForSingleObject(eventObject, gintUSBWaitTime) = WAIT_OBJECT_0)
+                If Not success Then HID_FileIO.SafeNativeMethods.CancelIo(readHandle)
+            Else
+                myDeviceDetected = False
+            End If
+        End If
+        If success Then Marshal.Copy(nonManagedBuffer, readBuffer, 0, readBuffer.Length)
+
+        Marshal.FreeHGlobal(nonManagedBuffer)
+        Marshal.FreeHGlobal(nonManagedOverlapped)
+        HID_FileIO.SafeNativeMethods.CloseHandle(eventObject)
+    End Sub
 
 #End Region
 
