@@ -85,8 +85,8 @@ Partial Public Class Reader
             ' length 6 sums bytes 1..5 and writes the low byte at index 6.
             outputReportBuffer(6) = CalcChecksum(outputReportBuffer(2) - 1, outputReportBuffer)
 
-            ReadAndWriteToDevice(True)
             CommunicationSuccess = False
+            ReadAndWriteToDevice(True)
             lngEventTimer = Now.Ticks + lngEventWaitTime
             ' Polls until the reply callback sets CommunicationSuccess or the deadline passes.
             ' DoEvents keeps window messages, including WM_DEVICECHANGE, flowing during the wait.
@@ -170,8 +170,8 @@ Partial Public Class Reader
 
             outputReportBuffer(15) = CalcChecksum(outputReportBuffer(2) - 1, outputReportBuffer)
 
-            ReadAndWriteToDevice(True)
             CommunicationSuccess = False
+            ReadAndWriteToDevice(True)
             lngEventTimer = Now.Ticks + lngEventWaitTime
             Do
                 Thread.Sleep(0)
@@ -210,8 +210,8 @@ Partial Public Class Reader
             Array.ConstrainedCopy(Data, 0, outputReportBuffer, 15, 16)
             outputReportBuffer(31) = CalcChecksum(outputReportBuffer(2) - 1, outputReportBuffer)
 
-            ReadAndWriteToDevice(True)
             CommunicationSuccess = False
+            ReadAndWriteToDevice(True)
             lngEventTimer = Now.Ticks + lngEventWaitTime
             Do
                 Thread.Sleep(0)
