@@ -92,7 +92,7 @@ Public Class modHIDDeviceManagement
     ''' True when the WM_DEVICECHANGE message m is about the device interface at mydevicePathName.
     ''' </summary>
     Public Function DeviceNameMatch(ByVal m As Message, ByVal mydevicePathName As String) As Boolean
-        If m.LParam = IntPtr.Zero OrElse Marshal.ReadInt32(m.LParam, 4) <> DBT_DEVTYP_DEVICEINTERFACE Then Return False
+        If Marshal.ReadInt32(m.LParam, 4) <> DBT_DEVTYP_DEVICEINTERFACE Then Return False
         Dim deviceNameString As String = Marshal.PtrToStringUni(New IntPtr(m.LParam.ToInt64 + DBCC_NAME_OFFSET))
         Return String.Compare(deviceNameString, mydevicePathName, True) = 0
     End Function
