@@ -18,6 +18,13 @@ Public Class ReaderTests
         AddHandler USBReader.USBEvent, Sub(sender, e) Events.Add(e)
     End Sub
 
+    Private Sub AttachWithBothSlotsFilled()
+        Attach()
+        Dim template() As Byte = USBReader.GetFingerTemlate().Template
+        USBReader.WriteFingerTemplateToCard(1, template)
+        USBReader.WriteFingerTemplateToCard(2, template)
+    End Sub
+
     <Fact>
     Public Sub New_Reader_finds_the_attached_reader()
         Attach()
@@ -148,10 +155,7 @@ Public Class ReaderTests
 
     <Fact>
     Public Sub A_deleted_finger_slot_reads_as_empty()
-        Attach()
-        Dim template() As Byte = USBReader.GetFingerTemlate().Template
-        USBReader.WriteFingerTemplateToCard(1, template)
-        USBReader.WriteFingerTemplateToCard(2, template)
+        AttachWithBothSlotsFilled()
         Assert.Equal(255, USBReader.DeleteFingerData(1))
         Assert.Equal(CInt(ErrorCodes.NoFingerData), USBReader.ReadFingerFromCard(1).ErrorCode)
         Assert.Equal(CInt(ErrorCodes.NoError), USBReader.ReadFingerFromCard(2).ErrorCode)
@@ -159,10 +163,7 @@ Public Class ReaderTests
 
     <Fact>
     Public Sub UninstallFingerprintFromCard_empties_both_slots()
-        Attach()
-        Dim template() As Byte = USBReader.GetFingerTemlate().Template
-        USBReader.WriteFingerTemplateToCard(1, template)
-        USBReader.WriteFingerTemplateToCard(2, template)
+        AttachWithBothSlotsFilled()
         Assert.Equal(255, USBReader.UninstallFingerprintFromCard())
         Assert.Equal(CInt(ErrorCodes.NoFingerData), USBReader.ReadFingerFromCard(1).ErrorCode)
         Assert.Equal(CInt(ErrorCodes.NoFingerData), USBReader.ReadFingerFromCard(2).ErrorCode)
