@@ -138,7 +138,7 @@ static void load_memory(uint8_t *memory)
 /* Answers one request; returns the status of a reply that carries no data, or 0. */
 static int answer(const uint8_t *q)
 {
-    uint8_t memory[MEMORY_SIZE], card[64];
+    uint8_t memory[MEMORY_SIZE], card[10];
     long numbers[3];
     int length = q[2], sum = 0;
     if (length < 3 || length >= REPORT) return CHECKSUM_ERROR;
@@ -162,12 +162,10 @@ static int answer(const uint8_t *q)
     long card_numbers[2 + 10];
     int card_numbers_count = read_numbers("card", card_numbers, 12);
     if (card_numbers_count < 2) return NO_CARD;
-    int id_length = card_numbers_count - 2;
-    for (int i = 0; i < id_length; i++) card[i] = (uint8_t)card_numbers[2 + i];
-    load_memory(memory);
 
-    switch (q[3]) {
-    case 0x07: {
+    if (q[3] == 0x07) {
+        int id_length = card_numbers_count - 2;
+        for (int i = 0; i < id_length; i++) card[i] = (uint8_t)card_numbers[2 + i];
         if (!(q[4] & card_numbers[0])) return NO_CARD;
         uint8_t *r = reply(21, 0x07);
         if (!r) return 0;
@@ -183,6 +181,9 @@ static int answer(const uint8_t *q)
         }
         return 0;
     }
+
+    load_memory(memory);
+    switch (q[3]) {
     case 0x10:
     case 0x11: {
         int offset = block_offset(q[12], q[13]);
