@@ -96,8 +96,10 @@ Public Module Constants
     ''' </summary>
     Public Enum ReadIDCardTypes
         ctUnknown = 0
+        ctEM4100 = 1
         ctMifare = 2
         ctHID = 4
+        ctAWID = 8
         ctDESFire = 16
         ctISO14443B = 32
     End Enum

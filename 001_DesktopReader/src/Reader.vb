@@ -138,6 +138,8 @@ Partial Public Class Reader
                             End If
                         Case ReadIDCardTypes.ctISO14443B
                             Array.Copy(inputReportBuffer, 7, retVal.ID, 0, 5)
+                        Case ReadIDCardTypes.ctEM4100, ReadIDCardTypes.ctAWID
+                            Array.Copy(inputReportBuffer, 7, retVal.ID, 0, inputReportBuffer(5))
                         Case ReadIDCardTypes.ctMifare
                             retVal.MifareType = inputReportBuffer(6)
                             ' Bytes 7..10 feed IDConverted7to4, and the full ID comes from bytes

@@ -85,6 +85,15 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
+    Public Sub ReadCardID_reads_EM4100_and_AWID_IDs()
+        Attach()
+        Device.Write("card", "1 0 0x0A 0x00 0x3C 0x51 0x7E")
+        Assert.Equal(New Byte() {10, 0, 60, 81, 126, 0, 0, 0, 0, 0}, USBReader.ReadCardID(CardTypes.EM4100).ID)
+        Device.Write("card", "8 0 0x21 0x43 0x65 0x07")
+        Assert.Equal(New Byte() {&H21, &H43, &H65, 7, 0, 0, 0, 0, 0, 0}, USBReader.ReadCardID(CardTypes.AWID).ID)
+    End Sub
+
+    <Fact>
     Public Sub HID_ID_length_is_37_bits_unless_bit_20_of_byte_4_is_set()
         Attach()
         Device.Write("card", "4 0 0x11 0x22 0x33 0x00 0x01 0x05")
