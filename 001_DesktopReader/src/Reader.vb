@@ -601,6 +601,8 @@ Partial Public Class Reader
         Try
 
 
+            ' A repeated search first closes the handles and the notification of the last one.
+            Shutdown()
             ' Reset first, so a failed search returns 255 (no device).
             _AttachedDevice = 255
             myDeviceDetected = False
@@ -796,8 +798,13 @@ Partial Public Class Reader
         Try
             ' FindTheHid returns the product code. A device that was opened but gave no answer to
             ' the product code query (255) therefore also counts as not detected here.
+            ' The search sends its own query through outputReportBuffer, so the caller's command
+            ' is put back afterwards and the query's reply does not count as its answer.
             If Not myDeviceDetected Then
+                Dim command() As Byte = CType(outputReportBuffer.Clone(), Byte())
                 myDeviceDetected = (FindTheHid() <> 255)
+                outputReportBuffer = command
+                CommunicationSuccess = False
             End If
 
             If myDeviceDetected Then

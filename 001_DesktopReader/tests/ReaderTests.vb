@@ -77,6 +77,17 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
+    Public Sub ReadCardID_finds_a_reader_attached_since_and_reads_the_card()
+        Device.Remove("reader")
+        Attach()
+        Device.Write("reader", "42 2 10")
+        Dim result As ReadIDResault = USBReader.ReadCardID(CardTypes.Mifare)
+        Assert.Equal(CInt(ErrorCodes.NoError), result.ErrorCode)
+        Assert.Equal(CInt(CardTypes.Mifare), result.CardType)
+        Assert.Equal(New Byte() {4, &H5A, &H3B, &H12}, result.IDConverted7to4)
+    End Sub
+
+    <Fact>
     Public Sub ReadCardID_without_the_requested_card_gives_NoCard()
         Attach()
         Assert.Equal(CInt(ErrorCodes.NoCard), USBReader.ReadCardID(CardTypes.EM4100).ErrorCode)
