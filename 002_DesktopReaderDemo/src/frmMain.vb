@@ -129,8 +129,8 @@ Public Class frmMain
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btnGetCardID_Click(sender As Object, e As EventArgs) Handles btnGetCardID.Click
-        ' Disabled for the whole blocking call so it cannot be clicked twice. The empty Catch
-        ' makes sure the button is enabled again even if the call throws.
+        ' Disabled for the whole blocking call so it cannot be clicked twice. The Catch shows
+        ' the error and makes sure the button is enabled again even if the call throws.
         btnGetCardID.Enabled = False
         Try
             'Set visible to 0 - the results labels
@@ -166,7 +166,8 @@ Public Class frmMain
                 lblID_Converted_Decimal.Text = BitConverter.ToUInt32(res.IDConverted7to4, 0).ToString
                 lblIDSize.Text = res.UIDLength.ToString
             End If
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         btnGetCardID.Enabled = True
     End Sub
@@ -181,37 +182,38 @@ Public Class frmMain
 
         'Freeze controls
         TableLayoutPanel2.Enabled = False
+        Try
+            'Set visible to 0 - the results labels
+            subClearText()
 
-        'Set visible to 0 - the results labels
-        subClearText()
 
+            'Set Key A or Key B
+            Dim AuthKey As Byte = 96
+            ' 96 (0x60) and 97 (0x61) are the MIFARE Classic authenticate commands for key A and key
+            ' B.
+            If rbB.Checked = True Then AuthKey = 97
+            'Create array with key values
+            Dim Key(5) As Byte
+            For i As Integer = 0 To 5
+                ' Implicit string to byte conversion. The key combos are drop-down lists of 0 to 255,
+                ' so the text always fits a byte. Key(0) is the LSB, following the order of
+                ' listcboxKey.
+                Key(i) = listcboxKey.Item(i).Text
+            Next
 
-        'Set Key A or Key B
-        Dim AuthKey As Byte = 96
-        ' 96 (0x60) and 97 (0x61) are the MIFARE Classic authenticate commands for key A and key
-        ' B.
-        If rbB.Checked = True Then AuthKey = 97
-        'Create array with key values
-        Dim Key(5) As Byte
-        For i As Integer = 0 To 5
-            ' Implicit string to byte conversion. The key combos are drop-down lists of 0 to 255,
-            ' so the text always fits a byte. Key(0) is the LSB, following the order of
-            ' listcboxKey.
-            Key(i) = listcboxKey.Item(i).Text
-        Next
-
-        'Read selected mifare card block.
-        Dim res As Constants.ReadBlockResault = USBReader.ReadMifareClassicBlock(AuthKey, _
-                                                                              Key, _
-                                                                              cboxSector.Text, _
-                                                                              cboxBlock.Text)
-        lblReadBlockResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res.ErrorCode)
-        If res.ErrorCode = 255 Then
-            txtClassicData.Text = Join(Array.ConvertAll(Of Byte, String)(res.BlockData, AddressOf ConvertByteToString), ", ")
-        End If
-
-        'UnFreeze controls
-        TableLayoutPanel2.Enabled = True
+            'Read selected mifare card block.
+            Dim res As Constants.ReadBlockResault = USBReader.ReadMifareClassicBlock(AuthKey, _
+                                                                                  Key, _
+                                                                                  cboxSector.Text, _
+                                                                                  cboxBlock.Text)
+            lblReadBlockResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res.ErrorCode)
+            If res.ErrorCode = 255 Then
+                txtClassicData.Text = Join(Array.ConvertAll(Of Byte, String)(res.BlockData, AddressOf ConvertByteToString), ", ")
+            End If
+        Finally
+            'UnFreeze controls, also when a call throws
+            TableLayoutPanel2.Enabled = True
+        End Try
     End Sub
 
     ''' <summary>
@@ -224,36 +226,37 @@ Public Class frmMain
         'Freeze controls
         btnReadBlock.Enabled = False
         btnWriteBlock.Enabled = False
+        Try
+            'Set visible to 0 - the results labels
+            subClearText()
 
-        'Set visible to 0 - the results labels
-        subClearText()
+            'Set Key A or Key B
+            Dim AuthKey As Byte = 96
+            If rbB.Checked = True Then AuthKey = 97
+            'Create array with key values
+            Dim Key(5) As Byte
+            For i As Integer = 0 To 5
+                Key(i) = listcboxKey.Item(i).Text
+            Next
 
-        'Set Key A or Key B
-        Dim AuthKey As Byte = 96
-        If rbB.Checked = True Then AuthKey = 97
-        'Create array with key values
-        Dim Key(5) As Byte
-        For i As Integer = 0 To 5
-            Key(i) = listcboxKey.Item(i).Text
-        Next
+            'Create array with the data to be written
+            Dim WriteData(15) As Byte
+            For j As Integer = 0 To 15
+                WriteData(j) = arrcboxWriteData(j).Text
+            Next
 
-        'Create array with the data to be written
-        Dim WriteData(15) As Byte
-        For j As Integer = 0 To 15
-            WriteData(j) = arrcboxWriteData(j).Text
-        Next
-
-        'Write data in selected mifare card block.
-        Dim res As Integer = USBReader.WriteMifareClassicBlock(AuthKey, _
-                                                               Key, _
-                                                               cboxSector.Text, _
-                                                               cboxBlock.Text, _
-                                                               WriteData)
-        lblReadBlockResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res)
-
-        'UnFreeze controls
-        btnReadBlock.Enabled = True
-        btnWriteBlock.Enabled = True
+            'Write data in selected mifare card block.
+            Dim res As Integer = USBReader.WriteMifareClassicBlock(AuthKey, _
+                                                                   Key, _
+                                                                   cboxSector.Text, _
+                                                                   cboxBlock.Text, _
+                                                                   WriteData)
+            lblReadBlockResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res)
+        Finally
+            'UnFreeze controls, also when a call throws
+            btnReadBlock.Enabled = True
+            btnWriteBlock.Enabled = True
+        End Try
     End Sub
 
 
@@ -304,8 +307,8 @@ Public Class frmMain
 
             End If
 
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         tlpBiometry.Enabled = True
     End Sub

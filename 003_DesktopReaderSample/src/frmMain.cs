@@ -96,7 +96,7 @@ namespace DesktopReaderSample
 		private void btnGetCardID_Click(System.Object sender, System.EventArgs e)
 		{
             // The button is re-enabled after the try/catch, so a failed read still leaves it
-            // usable. Exceptions are swallowed, and the labels stay cleared.
+            // usable. An exception's message is shown.
             btnGetCardID.Enabled = false;
 			try
 			{
@@ -131,70 +131,80 @@ namespace DesktopReaderSample
 			}
 			catch (Exception ex)
 			{
+				MessageBox.Show(ex.Message);
 			}
             btnGetCardID.Enabled = true;
 		}
 
 		private void btnReadBlock_Click(System.Object sender, System.EventArgs e)
 		{
-            // This disables the whole Mifare tab while the call runs. There is no try block, so a
-            // conversion or reader exception would leave the tab disabled.
+            // This disables the whole Mifare tab while the call runs. The finally block enables it
+            // again, also when a conversion or the reader throws.
             TableLayoutPanel2.Enabled = false;
-
-            subClearText();
-
-			byte keytype = (byte)Constants.MifareKeyType.KeyA;
-            if (rbB.Checked) keytype = (byte)Constants.MifareKeyType.KeyB;
-
-            // The six key bytes are taken in combo order, least significant byte first, as the
-            // label states.
-            byte[] key= new byte[6];
-            for (int i = 0; i < 6; i++)
+            try
             {
-                key[i]=Convert.ToByte(listcboxKey[i].Text);
+                subClearText();
+
+                byte keytype = (byte)Constants.MifareKeyType.KeyA;
+                if (rbB.Checked) keytype = (byte)Constants.MifareKeyType.KeyB;
+
+                // The six key bytes are taken in combo order, least significant byte first, as the
+                // label states.
+                byte[] key= new byte[6];
+                for (int i = 0; i < 6; i++)
+                {
+                    key[i]=Convert.ToByte(listcboxKey[i].Text);
+                }
+
+                Constants.ReadBlockResault result = USBReader.ReadMifareClassicBlock(keytype, key, Convert.ToByte(cboxSector.Text), Convert.ToByte(cboxBlock.Text));
+
+                lblReadBlockResponse.Text=Enum.GetName(typeof(Constants.ErrorCodes), result.ErrorCode);
+                if (result.ErrorCode == (int) Constants.ErrorCodes.NoError)
+                {
+
+                    txtClassicData.Text = string.Join(", ", Array.ConvertAll(result.BlockData, xx => Convert.ToString(xx)));
+
+                }
             }
-
-            Constants.ReadBlockResault result = USBReader.ReadMifareClassicBlock(keytype, key, Convert.ToByte(cboxSector.Text), Convert.ToByte(cboxBlock.Text));
-
-            lblReadBlockResponse.Text=Enum.GetName(typeof(Constants.ErrorCodes), result.ErrorCode);
-            if (result.ErrorCode == (int) Constants.ErrorCodes.NoError)
+            finally
             {
-
-                txtClassicData.Text = string.Join(", ", Array.ConvertAll(result.BlockData, xx => Convert.ToString(xx)));
-
+                TableLayoutPanel2.Enabled = true;
             }
-            TableLayoutPanel2.Enabled = true;
         }
 
         private void btnWriteBlock_Click(System.Object sender, System.EventArgs e)
         {
             btnReadBlock.Enabled = false;
             btnWriteBlock.Enabled = false;
-
-            subClearText();
-
-            byte keytype = (byte)Constants.MifareKeyType.KeyA;
-            if (rbB.Checked) keytype = (byte)Constants.MifareKeyType.KeyB;
-
-            byte[] key = new byte[6];
-            for (int i = 0; i < 6; i++)
+            try
             {
-                key[i] = Convert.ToByte(listcboxKey[i].Text);
-            }
+                subClearText();
 
-            // Each block is 16 bytes, one from each data combo built in frmMain_Load.
-            byte[] blockdata= new byte[16];
-            for (int i = 0; i < 16; i++)
+                byte keytype = (byte)Constants.MifareKeyType.KeyA;
+                if (rbB.Checked) keytype = (byte)Constants.MifareKeyType.KeyB;
+
+                byte[] key = new byte[6];
+                for (int i = 0; i < 6; i++)
+                {
+                    key[i] = Convert.ToByte(listcboxKey[i].Text);
+                }
+
+                // Each block is 16 bytes, one from each data combo built in frmMain_Load.
+                byte[] blockdata= new byte[16];
+                for (int i = 0; i < 16; i++)
+                {
+                    blockdata[i] = Convert.ToByte(arrcboxWriteData[i].Text);
+                }
+
+                int result = USBReader.WriteMifareClassicBlock(keytype, key, Convert.ToByte(cboxSector.Text), Convert.ToByte(cboxBlock.Text), blockdata);
+
+                lblReadBlockResponse.Text = Enum.GetName(typeof(Constants.ErrorCodes), result);
+            }
+            finally
             {
-                blockdata[i] = Convert.ToByte(arrcboxWriteData[i].Text);
+                btnReadBlock.Enabled = true;
+                btnWriteBlock.Enabled = true;
             }
-
-            int result = USBReader.WriteMifareClassicBlock(keytype, key, Convert.ToByte(cboxSector.Text), Convert.ToByte(cboxBlock.Text), blockdata);
-
-            lblReadBlockResponse.Text = Enum.GetName(typeof(Constants.ErrorCodes), result);
-
-            btnReadBlock.Enabled = true;
-            btnWriteBlock.Enabled = true; 
         }
 
         private void btnGetFinger_Click(System.Object sender, System.EventArgs e)
@@ -241,7 +251,7 @@ namespace DesktopReaderSample
             }
             catch (Exception ex)
             {
-
+                MessageBox.Show(ex.Message);
             }
 
             tlpBiometry.Enabled = true;
