@@ -101,7 +101,7 @@ Partial Public Class Reader
                 If inputReportBuffer(2) > 64 Then
                     retVal.ErrorCode = inputReportBuffer(2)
                 Else
-                    retVal.ErrorCode = 255
+                    retVal.ErrorCode = ErrorCodes.NoError
                     retVal.CardType = inputReportBuffer(4)
                     retVal.IDConverted7to4 = New Byte(3) {}
                     ' Length in bits from the byte count. Example: 7 bytes gives 56.
@@ -151,7 +151,7 @@ Partial Public Class Reader
                 End If
             End If
         Catch ex As Exception
-            retVal.ErrorCode = 100
+            retVal.ErrorCode = ErrorCodes.Exception
         End Try
         Return retVal
     End Function
@@ -185,13 +185,13 @@ Partial Public Class Reader
                 If inputReportBuffer(2) > 64 Then
                     retVal.ErrorCode = inputReportBuffer(2)
                 Else
-                    retVal.ErrorCode = 255
+                    retVal.ErrorCode = ErrorCodes.NoError
                     retVal.BlockData = New Byte(15) {}
                     Array.Copy(inputReportBuffer, 4, retVal.BlockData, 0, 16)
                 End If
             End If
         Catch ex As Exception
-            retVal.ErrorCode = 100
+            retVal.ErrorCode = ErrorCodes.Exception
         End Try
         Return retVal
     End Function
@@ -225,17 +225,17 @@ Partial Public Class Reader
                 ' Returns the device status byte as received, 0 on timeout and 100 on exception.
                 retVal = inputReportBuffer(2)
             Else
-                retVal = 0
+                retVal = ErrorCodes.NoAnswer
             End If
         Catch ex As Exception
-            retVal = 100
+            retVal = ErrorCodes.Exception
         End Try
         Return retVal
     End Function
     Public Function GetFingerTemlate() As FingerData
         Dim retVal As New FingerData
 
-        retVal.ErrorCode = 0
+        retVal.ErrorCode = ErrorCodes.NoAnswer
         Try
             gintUSBWaitTime = 31000
             outputReportBuffer(1) = &H1 'report ID
@@ -269,7 +269,7 @@ Partial Public Class Reader
                         ' Byte 5 is the packet index 0..7. Example: packet 3 fills template bytes
                         ' 144..191. An index above 7 overruns the template, and the Catch returns
                         ' 100.
-                        Array.ConstrainedCopy(inputReportBuffer, 6, retVal.Template, CInt(inputReportBuffer(5)) * 48, 48)
+                        Array.ConstrainedCopy(inputReportBuffer, 6, retVal.Template, inputReportBuffer(5) * 48, 48)
                         retVal.Quality = inputReportBuffer(4)
                         If retVal.Quality = &HC9 Then
                             retVal.TemplateType = &HC9
@@ -289,12 +289,12 @@ Partial Public Class Reader
                             ReadAndWriteToDevice(True)
                             lngEventTimer = Now.Ticks + lngEventWaitTime
                         Else
-                            retVal.ErrorCode = 255
+                            retVal.ErrorCode = ErrorCodes.NoError
                             Exit Do
                         End If
                     ' While busy, the code only reads again, without sending, and extends the
                     ' deadline to 31 s.
-                    Case &HB4 ' Device is buisy!
+                    Case ErrorCodes.DeviceBusy ' Device is buisy!
                         gintUSBWaitTime = 31000
                         ReadAndWriteToDevice(False)
                         lngEventTimer = Now.Ticks + 31 * glngSekundaTick
@@ -310,7 +310,7 @@ Partial Public Class Reader
                 Loop While Now.Ticks <= lngEventTimer
             Loop
         Catch ex As Exception
-            retVal.ErrorCode = 100
+            retVal.ErrorCode = ErrorCodes.Exception
         End Try
 
         Return retVal
@@ -340,28 +340,28 @@ Partial Public Class Reader
                     If CommunicationSuccess Then Exit Do
                 Loop While Now.Ticks <= lngEventTimer
                 If CommunicationSuccess Then
-                    If inputReportBuffer(2) <> 255 Then
+                    If inputReportBuffer(2) <> ErrorCodes.NoError Then
                         'Error occured
                         Return inputReportBuffer(2)
                     End If
 
                 Else
-                    Return 0
+                    Return ErrorCodes.NoAnswer
                 End If
 
             Next fingerSector
 
         Catch ex As Exception
-            Return 100
+            Return ErrorCodes.Exception
         End Try
         ' 255 only after all eight packets were acknowledged.
-        Return 255
+        Return ErrorCodes.NoError
     End Function
     Public Function ReadFingerFromCard(ByVal FingerNumber As Byte) As FingerData
         Dim retVal As New FingerData
         Dim ScanCounter As Byte
 
-        retVal.ErrorCode = 0
+        retVal.ErrorCode = ErrorCodes.NoAnswer
         Try
             ReDim retVal.Template(MAX_TEMPLATE_SIZE - 1)
             outputReportBuffer(1) = &H1 'report ID
@@ -390,7 +390,7 @@ Partial Public Class Reader
                     End If
                     Array.ConstrainedCopy(inputReportBuffer, 6, retVal.Template, ScanCounter * 48, 48)
                     If ScanCounter = 7 Then
-                        retVal.ErrorCode = 255 'Template is Ok
+                        retVal.ErrorCode = ErrorCodes.NoError 'Template is Ok
                     End If
                 Else
                     ' On timeout ErrorCode stays 0 and the template is only partly filled.
@@ -398,7 +398,7 @@ Partial Public Class Reader
                 End If
             Next ScanCounter
         Catch ex As Exception
-            retVal.ErrorCode = 100
+            retVal.ErrorCode = ErrorCodes.Exception
         End Try
         Return retVal
     End Function
@@ -424,10 +424,10 @@ Partial Public Class Reader
                 retVal = inputReportBuffer(2)
             Else
                 ' 0 means no reply arrived within 2 s.
-                retVal = 0
+                retVal = ErrorCodes.NoAnswer
             End If
         Catch ex As Exception
-            retVal = 100
+            retVal = ErrorCodes.Exception
         End Try
 
         Return retVal
@@ -464,10 +464,10 @@ Partial Public Class Reader
             If CommunicationSuccess Then
                 retVal = inputReportBuffer(2)
             Else
-                retVal = 0
+                retVal = ErrorCodes.NoAnswer
             End If
         Catch ex As Exception
-            retVal = 100
+            retVal = ErrorCodes.Exception
         End Try
 
         Return retVal
@@ -477,37 +477,35 @@ Partial Public Class Reader
     Public Function CompareTemplates(ByVal Template1() As Byte, ByVal Template2() As Byte, ByVal SecurityLevel As Integer) As MatchResault
         Dim retval As New MatchResault
         Try
-            Dim retVal2 As Boolean
+            Dim matched As Boolean
             ' Both templates are passed with the fixed length 384. ErrorCode carries the
             ' UFM_STATUS value, and 1 marks an exception here.
-            Dim ret3 As UFM_STATUS = Matcher.Verify(Template1, MAX_TEMPLATE_SIZE, Template2, MAX_TEMPLATE_SIZE, retVal2)
+            retval.ErrorCode = Matcher.Verify(Template1, MAX_TEMPLATE_SIZE, Template2, MAX_TEMPLATE_SIZE, matched)
 
-            retval.ErrorCode = ret3
-            retval.Match = retVal2
+            retval.Match = matched
         Catch ex As Exception
-            retval.ErrorCode = 1
+            retval.ErrorCode = MatchErrorCodes.Exception
         End Try
         Return retval
     End Function
     Public Function FindMatch(ByVal Template1() As Byte, ByVal Template2Array As Byte()(), ByVal Timeout As Integer) As FindMatchResault
         Dim retVal As New FindMatchResault
         Try
-            Dim templates() As Integer
+            Dim templateSizes() As Integer
             ' A Nothing array throws and returns ErrorCode 1.
             Dim count As Integer = Template2Array.Count
             Dim matchIndex As Integer
 
             ' Every candidate is declared 384 bytes long.
-            ReDim templates(count - 1)
+            ReDim templateSizes(count - 1)
             For i As Integer = 0 To count - 1
-                templates(i) = MAX_TEMPLATE_SIZE
+                templateSizes(i) = MAX_TEMPLATE_SIZE
             Next
-            Dim ret As UFM_STATUS = Matcher.Identify(Template1, MAX_TEMPLATE_SIZE, Template2Array, templates, count, Timeout, matchIndex)
+            retVal.ErrorCode = Matcher.Identify(Template1, MAX_TEMPLATE_SIZE, Template2Array, templateSizes, count, Timeout, matchIndex)
 
-            retVal.ErrorCode = ret
             retVal.MatchIndex = matchIndex
         Catch ex As Exception
-            retVal.ErrorCode = 1
+            retVal.ErrorCode = MatchErrorCodes.Exception
         End Try
 
         Return retVal
