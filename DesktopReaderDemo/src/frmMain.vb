@@ -13,7 +13,7 @@ Public Class frmMain
     ''' <summary>
     ''' Templates are kept in memory only. A template's displayed number is its list index + 1.
     ''' </summary>
-    Dim listEntolledTemplates As New List(Of Byte())
+    Dim listEnrolledTemplates As New List(Of Byte())
 
 
     ''' <summary>
@@ -138,10 +138,10 @@ Public Class frmMain
 
             ' The values are single bit flags: EM 1, Mifare 2, HID 4, AWID 8. The radio buttons
             ' are exclusive, so only one of the overrides below applies.
-            Dim CardType As Byte = 1
-            If rbMifare.Checked = True Then CardType = 2
-            If rbHID.Checked = True Then CardType = 4
-            If rbAWID.Checked = True Then CardType = 8
+            Dim CardType As Byte = Constants.CardTypes.EM4100
+            If rbMifare.Checked = True Then CardType = Constants.CardTypes.Mifare
+            If rbHID.Checked = True Then CardType = Constants.CardTypes.HID
+            If rbAWID.Checked = True Then CardType = Constants.CardTypes.AWID
 
             'Make read card ID query and show result in lblResault label
             Dim res As Constants.ReadIDResault = USBReader.ReadCardID(CardType)
@@ -150,16 +150,14 @@ Public Class frmMain
             lblErrorCode.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res.ErrorCode)
             ' For ReadCardID, 255 means success. The match calls use a different enum, where 0
             ' means success.
-            If res.ErrorCode = 255 Then
+            If res.ErrorCode = Constants.ErrorCodes.NoError Then
                 lblCardType.Text = [Enum].GetName(GetType(Constants.CardTypes), res.CardType)
-                ' Card type 2 is the same value sent for Mifare above. Only then is a Mifare
-                ' subtype reported.
-                If res.CardType = 2 Then
+                ' Only a Mifare card reports a Mifare subtype.
+                If res.CardType = Constants.CardTypes.Mifare Then
                     lblMifareType.Text = [Enum].GetName(GetType(Constants.MifareTypes), res.MifareType)
                 End If
                 lblID.Text = Join(Array.ConvertAll(Of Byte, String)(res.ID, AddressOf ConvertByteToString), ", ")
-                Dim IDDecimal As Decimal = ByteToDecimal(res.ID)
-                lblID_Decimal.Text = IDDecimal.ToString
+                lblID_Decimal.Text = ByteToDecimal(res.ID).ToString
                 lblIDConverted.Text = Join(Array.ConvertAll(Of Byte, String)(res.IDConverted7to4, AddressOf ConvertByteToString), ", ")
                 ' Reads the first four converted bytes little-endian, so the array must hold at
                 ' least 4 bytes. Example: {1, 2, 3, 4} shows as 67305985.
@@ -188,10 +186,8 @@ Public Class frmMain
 
 
             'Set Key A or Key B
-            Dim AuthKey As Byte = 96
-            ' 96 (0x60) and 97 (0x61) are the MIFARE Classic authenticate commands for key A and key
-            ' B.
-            If rbB.Checked = True Then AuthKey = 97
+            Dim AuthKey As Byte = Constants.MifareKeyType.KeyA
+            If rbB.Checked = True Then AuthKey = Constants.MifareKeyType.KeyB
             'Create array with key values
             Dim Key(5) As Byte
             For i As Integer = 0 To 5
@@ -207,7 +203,7 @@ Public Class frmMain
                                                                                   cboxSector.Text, _
                                                                                   cboxBlock.Text)
             lblReadBlockResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res.ErrorCode)
-            If res.ErrorCode = 255 Then
+            If res.ErrorCode = Constants.ErrorCodes.NoError Then
                 txtClassicData.Text = Join(Array.ConvertAll(Of Byte, String)(res.BlockData, AddressOf ConvertByteToString), ", ")
             End If
         Finally
@@ -231,8 +227,8 @@ Public Class frmMain
             subClearText()
 
             'Set Key A or Key B
-            Dim AuthKey As Byte = 96
-            If rbB.Checked = True Then AuthKey = 97
+            Dim AuthKey As Byte = Constants.MifareKeyType.KeyA
+            If rbB.Checked = True Then AuthKey = Constants.MifareKeyType.KeyB
             'Create array with key values
             Dim Key(5) As Byte
             For i As Integer = 0 To 5
@@ -276,11 +272,11 @@ Public Class frmMain
             'Reads finger enroll template
             Dim res As Constants.FingerData = USBReader.GetFingerTemlate()
             lblBiometryResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res.ErrorCode)
-            If res.ErrorCode = 255 Then
+            If res.ErrorCode = Constants.ErrorCodes.NoError Then
                 txtTemplateArray.Text = Join(Array.ConvertAll(Of Byte, String)(res.Template, AddressOf ConvertByteToString), ", ")
                 'Add the finger to the enrolled list
-                listEntolledTemplates.Add(res.Template)
-                lblEnrolledFingers.Text = listEntolledTemplates.Count.ToString
+                listEnrolledTemplates.Add(res.Template)
+                lblEnrolledFingers.Text = listEnrolledTemplates.Count.ToString
                 ' The item text is the new list count. This keeps every combo entry equal to its
                 ' template's list position + 1, which the Write, Verify and Find match handlers
                 ' rely on when they subtract 1.
@@ -326,7 +322,7 @@ Public Class frmMain
             subClearText()
             'Writes the selected enrolled template to the card as the selected finger.
             Dim res As Integer = USBReader.WriteFingerTemplateToCard(comboFingerToWriteInCard.Text, _
-                                                              listEntolledTemplates.Item(CInt(comboWriteTemplateToCard.Text) - 1))
+                                                              listEnrolledTemplates.Item(CInt(comboWriteTemplateToCard.Text) - 1))
             lblBiometryResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res)
 
         Catch ex As Exception
@@ -352,7 +348,7 @@ Public Class frmMain
             'Reads selected finger data from the card.
             Dim res As Constants.FingerData = USBReader.ReadFingerFromCard(comboTemplateToReadFromCard.Text)
             lblBiometryResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), res.ErrorCode)
-            If res.ErrorCode = 255 Then
+            If res.ErrorCode = Constants.ErrorCodes.NoError Then
                 txtTemplateArray.Text = Join(Array.ConvertAll(Of Byte, String)(res.Template, AddressOf ConvertByteToString), ", ")
             End If
         Catch ex As Exception
@@ -407,7 +403,7 @@ Public Class frmMain
             Dim LiveTemplate() As Byte
             'Reads live finger enroll data from the biometric scanner.
             Dim fd As Constants.FingerData = USBReader.GetFingerTemlate()
-            If fd.ErrorCode = 255 Then
+            If fd.ErrorCode = Constants.ErrorCodes.NoError Then
                 LiveTemplate = fd.Template
             Else
                 lblBiometryResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), fd.ErrorCode)
@@ -418,9 +414,9 @@ Public Class frmMain
             End If
 
             'Compares selected from the combo box template to the live finger enroll.
-            Dim res As Constants.MatchResault = USBReader.CompareTemplates(listEntolledTemplates.Item(CInt(comboFingerToVerify.Text) - 1), LiveTemplate, 3)
+            Dim res As Constants.MatchResault = USBReader.CompareTemplates(listEnrolledTemplates.Item(CInt(comboFingerToVerify.Text) - 1), LiveTemplate, 3)
             lblBiometryResponse.Text = [Enum].GetName(GetType(Constants.MatchErrorCodes), res.ErrorCode)
-            If res.ErrorCode = 0 Then
+            If res.ErrorCode = Constants.MatchErrorCodes.NoError Then
                 If res.Match = True Then
                     lblBiometryResponse.Text &= " - Finger MATCH with template " & comboFingerToVerify.Text
                 Else
@@ -447,7 +443,7 @@ Public Class frmMain
         comboFingerToVerify.Enabled = False
         comboWriteTemplateToCard.Items.Clear()
         comboWriteTemplateToCard.Enabled = False
-        listEntolledTemplates.Clear()
+        listEnrolledTemplates.Clear()
         lblEnrolledFingers.Text = "0"
         btnVerify.Enabled = False
         btnFindMatch.Enabled = False
@@ -497,7 +493,7 @@ Public Class frmMain
             Dim LiveTemplate() As Byte
             'Reads live finger enroll data from the biometric scanner.
             Dim fd As Constants.FingerData = USBReader.GetFingerTemlate()
-            If fd.ErrorCode = 255 Then
+            If fd.ErrorCode = Constants.ErrorCodes.NoError Then
                 LiveTemplate = fd.Template
             Else
                 lblBiometryResponse.Text = [Enum].GetName(GetType(Constants.ErrorCodes), fd.ErrorCode)
@@ -507,9 +503,9 @@ Public Class frmMain
             End If
 
             'Find match the live finger template to the selected enrolled finger templates.
-            Dim res As Constants.FindMatchResault = USBReader.FindMatch(LiveTemplate, listEntolledTemplates.ToArray, CInt(comboTimeout.Text))
+            Dim res As Constants.FindMatchResault = USBReader.FindMatch(LiveTemplate, listEnrolledTemplates.ToArray, CInt(comboTimeout.Text))
             lblBiometryResponse.Text = [Enum].GetName(GetType(Constants.MatchErrorCodes), res.ErrorCode)
-            If res.ErrorCode = 0 Then
+            If res.ErrorCode = Constants.MatchErrorCodes.NoError Then
                 ' MatchIndex is a 0-based list index, and -1 means no match. Adding 1 gives the
                 ' number shown in the combos.
                 If res.MatchIndex > -1 Then
@@ -573,7 +569,7 @@ Public Class frmMain
         lblDevice.Text = [Enum].GetName(GetType(Constants.Devices), readertype)
         ' Any code not listed leaves the controls as they were.
         Select Case readertype
-            Case 41
+            Case Constants.Devices.BIOPROX_BIO
                 'BIOPROX Biometry enabled
                 btnGetCardID.Enabled = True
                 flpMifareRW.Enabled = True
@@ -581,7 +577,7 @@ Public Class frmMain
                 'Enrollment is only for Bioprox
                 flpBioprox.Enabled = False
 
-            Case 42
+            Case Constants.Devices.BIOPROX_BIOSMART
                 'BIOPROX Biometry enabled Enrollment enabled
                 btnGetCardID.Enabled = True
                 flpMifareRW.Enabled = True
@@ -589,7 +585,7 @@ Public Class frmMain
                 'Enrollment is only for Bioprox
                 flpBioprox.Enabled = True
 
-            Case 40, 30
+            Case Constants.Devices.BIOPROX_SMART, Constants.Devices.BIOPROX
                 'Readers without biometry
                 btnGetCardID.Enabled = True
                 flpMifareRW.Enabled = True
@@ -629,8 +625,7 @@ Public Class frmMain
 
         ' ints(3) is the Decimal's scale and sign word, not value bits. Only IDs of up to 12 bytes
         ' give a plain whole number.
-        Dim value As New Decimal(ints)
-        ByteToDecimal = value
+        Return New Decimal(ints)
     End Function
 
 #Region "Event handlers"
