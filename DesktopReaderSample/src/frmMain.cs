@@ -11,7 +11,7 @@ namespace DesktopReaderSample
 		private Reader USBReader;
         List<ComboBox> listcboxKey=new List<ComboBox>();
         ComboBox[] arrcboxWriteData = new ComboBox[16];
-        List<byte[]> listEntolledTemplates = new List<byte[]>();
+        List<byte[]> listEnrolledTemplates = new List<byte[]>();
 		public frmMain()
 		{
 			InitializeComponent();
@@ -103,11 +103,11 @@ namespace DesktopReaderSample
 				subClearText();
 				// Card type codes are single bits: EM4100 = 1, Mifare = 2, HID = 4, AWID = 8.
 				// EM4100 is the default when no other radio button is checked.
-				byte cardtype = 1;
+				byte cardtype = (byte)Constants.CardTypes.EM4100;
 
-				if (rbMifare.Checked) cardtype = 2;
-				if (rbHID.Checked) cardtype = 4;
-				if (rbAWID.Checked) cardtype = 8;
+				if (rbMifare.Checked) cardtype = (byte)Constants.CardTypes.Mifare;
+				if (rbHID.Checked) cardtype = (byte)Constants.CardTypes.HID;
+				if (rbAWID.Checked) cardtype = (byte)Constants.CardTypes.AWID;
 
 				Constants.ReadIDResault result = USBReader.ReadCardID(cardtype);
 
@@ -118,11 +118,10 @@ namespace DesktopReaderSample
 					if (result.CardType == (int)Constants.CardTypes.Mifare) {
 						lblMifareType.Text = Enum.GetName(typeof(Constants.MifareTypes), result.MifareType);
 					}
-					lblID.Text = string.Join(", ", Array.ConvertAll(result.ID, xx => Convert.ToString(xx)));
-					decimal temp = ByteToDecimal(result.ID);
-					lblID_Decimal.Text = temp.ToString();
+					lblID.Text = string.Join(", ", Array.ConvertAll(result.ID, b => Convert.ToString(b)));
+					lblID_Decimal.Text = ByteToDecimal(result.ID).ToString();
 
-					lblIDConverted.Text = string.Join(", ", Array.ConvertAll(result.IDConverted7to4, xx => Convert.ToString(xx)));
+					lblIDConverted.Text = string.Join(", ", Array.ConvertAll(result.IDConverted7to4, b => Convert.ToString(b)));
 					// This reads only the first four bytes as a little-endian UInt32. Example: {1,
 					// 0, 0, 0} shows 1.
 					lblID_Converted_Decimal.Text = BitConverter.ToUInt32(result.IDConverted7to4, 0).ToString();
@@ -162,7 +161,7 @@ namespace DesktopReaderSample
                 if (result.ErrorCode == (int) Constants.ErrorCodes.NoError)
                 {
 
-                    txtClassicData.Text = string.Join(", ", Array.ConvertAll(result.BlockData, xx => Convert.ToString(xx)));
+                    txtClassicData.Text = string.Join(", ", Array.ConvertAll(result.BlockData, b => Convert.ToString(b)));
 
                 }
             }
@@ -221,12 +220,12 @@ namespace DesktopReaderSample
                 lblBiometryResponse.Text = Enum.GetName(typeof(Constants.ErrorCodes), result.ErrorCode);
                 if (result.ErrorCode== (int) Constants.ErrorCodes.NoError)
                 {
-                    txtTemplateArray.Text=string.Join(", ", Array.ConvertAll(result.Template, xx => Convert.ToString(xx)));
+                    txtTemplateArray.Text=string.Join(", ", Array.ConvertAll(result.Template, b => Convert.ToString(b)));
                     // The new template's number is the list count after adding it, and the combos
                     // store that number as text. Clearing the list must also clear the combos, or
                     // the numbers would point at the wrong entries.
-                    listEntolledTemplates.Add(result.Template);
-                    lblEnrolledFingers.Text = listEntolledTemplates.Count.ToString();
+                    listEnrolledTemplates.Add(result.Template);
+                    lblEnrolledFingers.Text = listEnrolledTemplates.Count.ToString();
                     comboWriteTemplateToCard.Items.Add(lblEnrolledFingers.Text);
                     comboWriteTemplateToCard.Text = lblEnrolledFingers.Text;
                     btnWriteFinger.Enabled = true;
@@ -265,9 +264,9 @@ namespace DesktopReaderSample
             {
                 subClearText();
 
-                // Template numbers in the combo are 1-based positions in listEntolledTemplates,
+                // Template numbers in the combo are 1-based positions in listEnrolledTemplates,
                 // hence the minus one. The card slot number is passed through as typed.
-                int result = USBReader.WriteFingerTemplateToCard(Convert.ToByte(comboFingerToWriteInCard.Text), (byte[])listEntolledTemplates[Convert.ToInt32(comboWriteTemplateToCard.Text) - 1]);
+                int result = USBReader.WriteFingerTemplateToCard(Convert.ToByte(comboFingerToWriteInCard.Text), listEnrolledTemplates[Convert.ToInt32(comboWriteTemplateToCard.Text) - 1]);
 
                 lblBiometryResponse.Text = Enum.GetName(typeof(Constants.ErrorCodes), result);
 
@@ -293,7 +292,7 @@ namespace DesktopReaderSample
 
                 if (result.ErrorCode == (int)Constants.ErrorCodes.NoError)
                 {
-                    txtTemplateArray.Text = string.Join(", ", Array.ConvertAll(result.Template, xx => Convert.ToString(xx)));
+                    txtTemplateArray.Text = string.Join(", ", Array.ConvertAll(result.Template, b => Convert.ToString(b)));
                 }
             }
             catch (Exception ex)
@@ -346,11 +345,11 @@ namespace DesktopReaderSample
                     return;
                 }
 
-                // The selected number is a 1-based index into listEntolledTemplates. Only
+                // The selected number is a 1-based index into listEnrolledTemplates. Only
                 // templates of type 100 are added to comboFingerToVerify, but the numbers it holds
                 // are counts over all enrolled templates, so they still point at the right list
                 // entry.
-                Constants.MatchResault matchResult = USBReader.CompareTemplates((byte[])listEntolledTemplates[Convert.ToInt32(comboFingerToVerify.Text) - 1], (byte[])template, Convert.ToInt32(comboSecurityLevel.Text));
+                Constants.MatchResault matchResult = USBReader.CompareTemplates(listEnrolledTemplates[Convert.ToInt32(comboFingerToVerify.Text) - 1], template, Convert.ToInt32(comboSecurityLevel.Text));
 
                 lblBiometryResponse.Text = Enum.GetName(typeof(Constants.MatchErrorCodes), matchResult.ErrorCode);
                 if (matchResult.ErrorCode == (int)Constants.MatchErrorCodes.NoError)
@@ -378,7 +377,7 @@ namespace DesktopReaderSample
             // index survives.
             comboFingerToVerify.Items.Clear(); comboFingerToVerify.Enabled = false;
             comboWriteTemplateToCard.Items.Clear(); comboWriteTemplateToCard.Enabled=false;
-            listEntolledTemplates.Clear();
+            listEnrolledTemplates.Clear();
             lblEnrolledFingers.Text = "0";
             btnVerify.Enabled = false;
             btnFindMatch.Enabled = false;
@@ -387,12 +386,12 @@ namespace DesktopReaderSample
         private void comboSecurityLevel_SelectedIndexChanged(System.Object sender, System.EventArgs e)
         {
             // SelectedIndexChanged can fire before the reader is created, hence the null check.
-            if ((USBReader != null)) USBReader.SecurityLevel = Convert.ToInt32(comboSecurityLevel.Text);
+            if (USBReader != null) USBReader.SecurityLevel = Convert.ToInt32(comboSecurityLevel.Text);
         }
 
         private void checkFastMode_CheckedChanged(System.Object sender, System.EventArgs e)
         {
-            if ((USBReader != null)) USBReader.FastMode = checkFastMode.Checked;
+            if (USBReader != null) USBReader.FastMode = checkFastMode.Checked;
         }
 
         private void btnFindMatch_Click(System.Object sender, System.EventArgs e)
@@ -418,7 +417,7 @@ namespace DesktopReaderSample
 
                 // Every enrolled template is passed, in enrollment order, so MatchIndex lines up
                 // with the numbers shown in the combos.
-                Constants.FindMatchResault findmatchResult = USBReader.FindMatch((byte[])template, (byte[][])listEntolledTemplates.ToArray(), Convert.ToInt32(comboTimeout.Text));
+                Constants.FindMatchResault findmatchResult = USBReader.FindMatch(template, listEnrolledTemplates.ToArray(), Convert.ToInt32(comboTimeout.Text));
 
                 lblBiometryResponse.Text = Enum.GetName(typeof(Constants.MatchErrorCodes), findmatchResult.ErrorCode);
                 if (findmatchResult.ErrorCode == (int)Constants.MatchErrorCodes.NoError)
@@ -516,7 +515,7 @@ namespace DesktopReaderSample
             int[] parts = new int[4];
             for (int i = 0; i <= 15; i += 4)
             {
-                parts[i / 4] = BitConverter.ToInt32((byte[])bytes, i);
+                parts[i / 4] = BitConverter.ToInt32(bytes, i);
             }
             // The fourth int is decimal's flags word, so a card ID longer than 12 bytes would set
             // scale or sign bits and the constructor would throw. Shorter IDs leave it zero.
