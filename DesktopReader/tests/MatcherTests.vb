@@ -1,5 +1,5 @@
 ''' <summary>
-''' The matcher jobs and CalcChecksum, through Reader as the programs create it. No reader is
+''' The matcher calls and CalcChecksum, through Reader as the programs create it. No reader is
 ''' attached here.
 ''' </summary>
 Public Class MatcherTests

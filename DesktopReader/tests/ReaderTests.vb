@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Runtime.InteropServices
 
 ''' <summary>
-''' The reader jobs through Reader, on the device stand-in with a copy of the sample device: a
+''' The reader's calls through Reader, on the device stand-in with a copy of the sample device: a
 ''' model 42 reader, a Mifare card and a finger on the scanner.
 ''' </summary>
 Public Class ReaderTests
@@ -190,7 +190,7 @@ Public Class ReaderTests
     End Sub
 
     <Fact>
-    Public Sub Card_jobs_without_a_card_give_NoCard()
+    Public Sub Card_calls_without_a_card_give_NoCard()
         Attach()
         Device.Remove("card")
         Assert.Equal(CInt(ErrorCodes.NoCard), USBReader.ReadMifareClassicBlock(MifareKeyType.KeyA, FactoryKey, 1, 0).ErrorCode)
